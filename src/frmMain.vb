@@ -8,7 +8,7 @@ Public Class frmMain
 
     Public _updateCommandLine As String
 
-    Private _updateURL As String = "http://updates.example/"
+    Private _updateURL As String = My.Settings.UpdateURL
     Private m_XMLFilename As String = Application.StartupPath & "\tasklistdata.xml"
 
     Public m_Tasks As New ArrayList()

@@ -91,6 +91,15 @@ Namespace My
                 Me("Size") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://updates.example/")>  _
+        Public ReadOnly Property UpdateURL() As String
+            Get
+                Return CType(Me("UpdateURL"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
