@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class dlgNewTask
+Partial Class dlgProperties
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -31,7 +31,7 @@ Partial Class dlgNewTask
         Me.lblCategory = New System.Windows.Forms.Label
         Me.lblTitle = New System.Windows.Forms.Label
         Me.txtTitle = New System.Windows.Forms.TextBox
-        Me.txtCategory = New System.Windows.Forms.TextBox
+        Me.txtCategory = New System.Windows.Forms.ComboBox
         Me.txtDescription = New System.Windows.Forms.TextBox
         Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel
         Me.chkDue = New System.Windows.Forms.CheckBox
@@ -191,7 +191,7 @@ Partial Class dlgNewTask
         Me.chkDue.Text = "Due"
         Me.chkDue.UseVisualStyleBackColor = True
         '
-        'dlgNewTask
+        'dlgProperties
         '
         Me.AcceptButton = Me.OK_Button
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -203,7 +203,7 @@ Partial Class dlgNewTask
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "dlgNewTask"
+        Me.Name = "dlgProperties"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "New Task"
@@ -221,7 +221,7 @@ Partial Class dlgNewTask
     Friend WithEvents chkStarted As System.Windows.Forms.CheckBox
     Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents txtDescription As System.Windows.Forms.TextBox
-    Friend WithEvents txtCategory As System.Windows.Forms.TextBox
+    Friend WithEvents txtCategory As System.Windows.Forms.ComboBox
     Friend WithEvents txtTitle As System.Windows.Forms.TextBox
     Friend WithEvents lblTitle As System.Windows.Forms.Label
     Friend WithEvents lblCategory As System.Windows.Forms.Label
