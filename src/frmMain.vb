@@ -14,6 +14,9 @@ Public Class frmMain
     Public m_Tasks As New ArrayList()
     Public m_TasksFiltered As New ArrayList()
     Private m_Filter As New ArrayList()
+    ' Set when the data file could not be read, so that the empty list does not overwrite the
+    ' backup just restored in its place.
+    Private m_ReadFailed As Boolean
 
 
     ''' <summary>
@@ -208,9 +211,9 @@ Public Class frmMain
                 If itemIndex >= 0 Then m_Tasks(itemIndex) = task
             Next
 
-            ' The filtered list is emptied here before ApplyFilter refills it, so it never holds
-            ' an entry twice.
-            m_TasksFiltered.Clear()
+            ' A new, empty filtered list is made here before ApplyFilter fills it, so it never holds
+            ' an entry twice, and the list box binds it afresh at position 0.
+            m_TasksFiltered = New ArrayList()
         End If
 
         mlbTaskList.DataSource = m_Tasks
@@ -308,6 +311,7 @@ Public Class frmMain
             'Restore the last backup dataset
             If File.Exists(Application.StartupPath() & "\tasklistdata.xml.backup") Then
                 File.Copy(Application.StartupPath() & "\tasklistdata.xml.backup", Application.StartupPath() & "\tasklistdata.xml", True)
+                m_ReadFailed = True
                 MsgBox("There was an error reading your dataset.  Restart the application to read from the last backup dataset.", MsgBoxStyle.Critical, "Read Error")
             End If
         End Try
@@ -316,13 +320,14 @@ Public Class frmMain
 
     Private Sub SaveDataset(ByVal XMLFilename As String)
 
+        If m_ReadFailed Then Exit Sub
         modTaskListXML.TaskListToXML(m_Tasks, XMLFilename)
 
     End Sub
 
     Private Sub mlbTaskList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mlbTaskList.SelectedIndexChanged
-        ' Filtered entries are the same objects as in m_Tasks, so IndexOf finds them by reference.
-        ucTaskDetails.LoadTask(m_Tasks.Item(m_Tasks.IndexOf(mlbTaskList.SelectedItem)))
+        ' Filtered entries are the same objects as in m_Tasks. With no selection, Nothing is passed.
+        ucTaskDetails.LoadTask(mlbTaskList.SelectedItem)
     End Sub
 
     Private Sub tsbNewTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbNewTask.Click
