@@ -1,6 +1,7 @@
 Public Class ucTaskDetails
 
     Private m_Task As TaskListItem
+    Private m_Source As New BindingSource
     Public Event PropertiesClicked(ByVal sender As Object, ByVal e As System.EventArgs)
     Public Sub UpdateList()
         ' Only works while this control sits on frmMain; any other parent form makes the cast
@@ -22,13 +23,13 @@ Public Class ucTaskDetails
         ' A Nothing task leaves the previously loaded task on display.
         If Task Is Nothing Then Exit Sub
         m_Task = Task
-        ' Old bindings must go first: binding the same property twice throws, and a leftover
-        ' binding would keep writing to the previous task.
-        editNotes.rtbDoc.DataBindings.Clear()
-        cboCategory.DataBindings.Clear()
-
-        editNotes.rtbDoc.DataBindings.Add("Rtf", m_Task, "Notes")
-        cboCategory.DataBindings.Add("Text", m_Task, "Category")
+        ' The controls are bound once, to a source that is then pointed at each task in turn: a
+        ' binding that was cleared can keep writing to the previous task (Mono).
+        If cboCategory.DataBindings.Count = 0 Then
+            editNotes.rtbDoc.DataBindings.Add("Rtf", m_Source, "Notes")
+            cboCategory.DataBindings.Add("Text", m_Source, "Category")
+        End If
+        m_Source.DataSource = m_Task
 
         lblCreatedDate.Text = m_Task.Created
         lblStartedDate.Text = m_Task.Started
