@@ -212,8 +212,8 @@ Public Class TaskListItem
         Set(ByVal sValue As String)
             If sValue <> String.Empty Then
                 Try
-                    ' If added the DateCreated check to ensure that the Due Date is after the Created Date
-                    If CDate(sValue) > m_Created Then
+                    ' If added the DateCreated check to ensure that the Due Date is on or after the Created Date
+                    If CDate(sValue) >= m_Created Then
                         ' if all the checks have passed, then set the Due Date
                         m_Due = (DateValue(sValue))
                     End If
