@@ -86,6 +86,8 @@ Partial Public Class MultiLineListBox
     ' Variable owner draw makes OnMeasureItem run for each item, so a task can be as tall as its
     ' wrapped description needs.
     Me.DrawMode = Windows.Forms.DrawMode.OwnerDrawVariable
+    ' Windows sizes no variable owner-drawn list to whole items; Mono would, by ItemHeight.
+    Me.IntegralHeight = False
     Me.ResizeRedraw = True
     Me.SetStyle(ControlStyles.DoubleBuffer, True)
     ' With Opaque set, the control paints no background of its own; each item fills its own bounds
@@ -143,10 +145,12 @@ Partial Public Class MultiLineListBox
     Select Case m.Msg
       Case WM_MOUSEWHEEL
         GetXY(m.WParam, x, y)
+        ' Mono pages even this list by ItemHeight, so it takes the top task's; Windows ignores it here.
+        If Items.Count > 0 Then ItemHeight = Math.Min(GetItemHeight(TopIndex), 255)
         If y > 0 Then 'Mouse wheel was moved up
-          SendMessage(Me.Handle, WM_VSCROLL, SB_LINEUP, IntPtr.Zero)
+          TopIndex -= 1
         Else
-          SendMessage(Me.Handle, WM_VSCROLL, SB_LINEDOWN, IntPtr.Zero)
+          TopIndex += 1
         End If
       Case Else
         MyBase.WndProc(m)

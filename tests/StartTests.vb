@@ -13,6 +13,20 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub MouseWheel_ScrollsTheListOneTaskANotchAndStopsAtTheTop()
+        WriteTasks(Enumerable.Range(1, 12).Select(Function(i) TaskXml(i, "Work", "Task " & i)).ToArray())
+        Using frm = OpenMain()
+            Dim list = frm.mlbTaskList
+            Dim tops As New List(Of Integer)
+            For Each delta In {-120, 120, 120}
+                list.WindowTarget.OnMessage(Message.Create(list.Handle, &H20A, New IntPtr(delta << 16), IntPtr.Zero))
+                tops.Add(list.TopIndex)
+            Next
+            Assert.Equal({1, 0, 0}, tops)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub About_ShowsTheProgramsNameAndVersion()
         WriteTasks()
         Using frm = OpenMain()
