@@ -1,8 +1,9 @@
 ' Stand-in for the program's updater, autoupdate.exe, which is not to be had. The program downloads
 ' it and starts it with "exe path|files URL|file names|update key|command line". It waits for the
-' program, its parent process (found through Linux's /proc), to exit; downloads each named file from
-' the URL into the program's folder; and starts the program again with the update key and the old
-' command line.
+' program to exit: while any process maps that exe, as Mono maps a running assembly (found through
+' Linux's /proc; Mono starts the updater detached, so it is not the program's child). It then
+' downloads each named file from the URL into the program's folder and starts the program again
+' with the update key and the old command line.
 Imports System.IO
 Imports System.Net
 
@@ -11,11 +12,9 @@ Module AutoUpdater
         Dim parts = Command().Split("|"c)
         Dim program = parts(0)
 
-        Dim stat = File.ReadAllText("/proc/self/stat")
-        Try
-            Process.GetProcessById(CInt(stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1))).WaitForExit()
-        Catch ex As ArgumentException ' already gone
-        End Try
+        While Directory.GetDirectories("/proc").Any(Function(dir) Maps(dir).Any(Function(line) line.EndsWith(" " & program)))
+            Threading.Thread.Sleep(200)
+        End While
 
         Using client As New WebClient
             For Each name In parts(2).Split(","c)
@@ -24,4 +23,12 @@ Module AutoUpdater
         End Using
         Process.Start(program, parts(3) & " " & parts(4))
     End Sub
+
+    Private Function Maps(ByVal dir As String) As String()
+        Try
+            Return File.ReadAllLines(Path.Combine(dir, "maps"))
+        Catch ex As Exception ' not a process, gone, or not ours to read
+            Return {}
+        End Try
+    End Function
 End Module
