@@ -28,6 +28,8 @@ Public Class frmMain
         splList.Panel2.Focus()
         splSettings.Panel1.Focus()
         mlbTaskList.Focus()
+        ' Mono's activation focuses the form's ActiveControl, or else its first control.
+        Me.ActiveControl = mlbTaskList
 
     End Sub
 
