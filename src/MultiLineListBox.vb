@@ -145,8 +145,6 @@ Partial Public Class MultiLineListBox
     Select Case m.Msg
       Case WM_MOUSEWHEEL
         GetXY(m.WParam, x, y)
-        ' Mono pages even this list by ItemHeight, so it takes the top task's; Windows ignores it here.
-        If Items.Count > 0 Then ItemHeight = Math.Min(GetItemHeight(TopIndex), 255)
         If y > 0 Then 'Mouse wheel was moved up
           TopIndex -= 1
         Else
@@ -176,6 +174,9 @@ Partial Public Class MultiLineListBox
       ' description 30 px, title 15 px, 6 px above and below, and 8 px under the title gives 30 +
       ' 15 + 12 + 8 = 65.
       e.ItemHeight = Int(sizef.Height + sizef2.Height + PaddingY * 2 + PaddingTitle)
+      ' Mono pages even this list (scroll bar, keys, wheel) by ItemHeight, so it takes the tallest
+      ' task's and a selected task stays in view; Windows only stores it here.
+      ItemHeight = Math.Min(Math.Max(ItemHeight, e.ItemHeight), 255)
       e.ItemWidth = Me.Width
     End If
 

@@ -27,6 +27,21 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub ArrowKeys_WalkTheFocusedListAndItFollowsTheSelection()
+        ' The last task, with no description, is shorter than the others.
+        WriteTasks(Enumerable.Range(1, 12).Select(Function(i) TaskXml(i, "Work", "Task " & i).Replace(">d12<", "><")).ToArray())
+        Using frm = OpenMain()
+            Dim list = frm.mlbTaskList
+            Assert.Same(list, frm.ActiveControl)
+            For i = 1 To 11
+                list.WindowTarget.OnMessage(Message.Create(list.Handle, &H100, New IntPtr(Keys.Down), IntPtr.Zero))
+            Next
+            Assert.Equal(11, list.SelectedIndex)
+            Assert.InRange(list.GetItemRectangle(11).Bottom, 1, list.ClientSize.Height)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub About_ShowsTheProgramsNameAndVersion()
         WriteTasks()
         Using frm = OpenMain()
