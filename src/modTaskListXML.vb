@@ -5,6 +5,7 @@ Imports System.Xml
 
 Module modTaskListXML
   Public Sub TaskListToXML(ByVal Tasks As ArrayList, ByVal XMLFile As String)
+    Dim xmlOut As XmlTextWriter = Nothing
     Try
       ' Only a non-empty file becomes the backup, so an empty one never replaces an earlier good
       ' backup.
@@ -18,7 +19,7 @@ Module modTaskListXML
         End If
       End If
 
-      Dim xmlOut As New XmlTextWriter(XMLFile, Encoding.UTF8)
+      xmlOut = New XmlTextWriter(XMLFile, Encoding.UTF8)
       With xmlOut
         .Formatting = Formatting.Indented
         .Indentation = 1
@@ -81,17 +82,20 @@ Module modTaskListXML
         .Close()
       End With
     Catch ex As Exception
+      ' A failed write is closed and emptied, so that the Finally below can put the backup back.
+      If xmlOut IsNot Nothing Then xmlOut.Close() : System.IO.File.WriteAllText(XMLFile, String.Empty)
       MsgBox("XML Write Error occured: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Error")
     Finally
-      ' This also runs after a failed write. A zero-length file means nothing reached the disk, so
-      ' it is dropped and the backup is moved back under the original name.
+      ' This also runs after a failed write. A zero-length file means the write failed or nothing
+      ' reached the disk, so it is dropped and the backup, where there is one, is moved back under the
+      ' original name.
       If System.IO.File.Exists(XMLFile) Then 'If Exists Then
         Dim fi As New System.IO.FileInfo(XMLFile)
         If fi.Length = 0 Then
           'Delete, it's broke
           fi.Delete()
 
-          System.IO.File.Move(XMLFile & ".backup", XMLFile)
+          If System.IO.File.Exists(XMLFile & ".backup") Then System.IO.File.Move(XMLFile & ".backup", XMLFile)
         End If
       End If
     End Try
@@ -107,6 +111,7 @@ Module modTaskListXML
       If XMLIn.NodeType = XmlNodeType.Element Then
       End If
     End While
+    XMLIn.Close()
 
     Return Nothing
   End Function

@@ -73,7 +73,7 @@ Public Class RulesTests
     End Sub
 
     <Fact>
-    Public Sub TaskListToXML_RestoresThePreviousFileWhenNothingWasWritten()
+    Public Sub TaskListToXML_RestoresThePreviousFileWhenTheWriteFails()
         Dim file = Path.GetTempFileName()
         IO.File.WriteAllText(file, "previous")
         Dim message As String = Nothing
@@ -81,7 +81,10 @@ Public Class RulesTests
                                message = box.Text
                                box.Close()
                            End Sub)
-        modTaskListXML.TaskListToXML(New ArrayList From {"not a task"}, file)
+        ' Enough tasks that part of the file reaches the disk before the failing item.
+        Dim tasks As New ArrayList(Enumerable.Range(1, 300).Select(Function(i) Item("task " & i)).ToArray())
+        tasks.Add("not a task")
+        modTaskListXML.TaskListToXML(tasks, file)
         Assert.Equal("Error", message)
         Assert.Equal("previous", IO.File.ReadAllText(file))
     End Sub
