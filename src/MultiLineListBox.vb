@@ -125,12 +125,12 @@ Partial Public Class MultiLineListBox
   ''' <summary>
   ''' Splits the low 32 bits of Param into two signed 16-bit halves: X gets the low word and Y the
   ''' high word. In a wheel WParam the high word is the delta, positive when the wheel rolls away
-  ''' from the user.
+  ''' from the user. A 64-bit Windows WParam holds them zero-extended, so all 64 bits are read.
   ''' </summary>
   Private Sub GetXY(ByVal Param As IntPtr, ByRef X As Integer, ByRef Y As Integer)
     Dim bytes() As Byte
 
-    bytes = System.BitConverter.GetBytes(Param.ToInt32)
+    bytes = System.BitConverter.GetBytes(Param.ToInt64)
     X = System.BitConverter.ToInt16(bytes, 0)
     Y = System.BitConverter.ToInt16(bytes, 2)
   End Sub
@@ -235,12 +235,14 @@ Partial Public Class MultiLineListBox
       descX, descY, _
       e.Bounds.Width - PaddingX * 2, Me.titleFont.Height))
 
-      e.Graphics.DrawString(Task.Description, Me.Font, New SolidBrush(inactiveText), New Rectangle(descX + Me.PaddingIndent, e.Bounds.Top + messageY, e.Bounds.Width - PaddingX * 2 - 16, e.Bounds.Height - PaddingY * 2 - messageY))
+      Using descBrush As New SolidBrush(inactiveText)
+        e.Graphics.DrawString(Task.Description, Me.Font, descBrush, New Rectangle(descX + Me.PaddingIndent, e.Bounds.Top + messageY, e.Bounds.Width - PaddingX * 2 - 16, e.Bounds.Height - PaddingY * 2 - messageY))
+      End Using
 
       ' The due date is right-aligned in the same box as the title line, so a long title can run
       ' under it.
       e.Graphics.DrawString(Task.Due, Me.descFont, Me.brushDueText, New Rectangle(descX, descY, e.Bounds.Width - PaddingX * 2, Me.titleFont.Height), formatRightAlign)
-      e.Graphics.DrawRectangle(New Pen(SystemColors.InactiveBorder), e.Bounds)
+      e.Graphics.DrawRectangle(SystemPens.InactiveBorder, e.Bounds)
 
       If (e.State And DrawItemState.Focus) = DrawItemState.Focus Then
         e.DrawFocusRectangle()
