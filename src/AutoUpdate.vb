@@ -180,7 +180,7 @@ Public Class TaskListItem
         Set(ByVal sValue As String)
             If sValue <> String.Empty Then
                 Try
-                    m_Created = DateValue(sValue)
+                    m_Created = StringToDate(sValue)
                 Catch ex As Exception
                 End Try
             Else
@@ -213,9 +213,9 @@ Public Class TaskListItem
             If sValue <> String.Empty Then
                 Try
                     ' If added the DateCreated check to ensure that the Due Date is on or after the Created Date
-                    If CDate(sValue) >= m_Created Then
+                    If StringToDate(sValue) >= m_Created Then
                         ' if all the checks have passed, then set the Due Date
-                        m_Due = (DateValue(sValue))
+                        m_Due = (StringToDate(sValue))
                     End If
                 Catch ex As Exception
                 End Try
@@ -248,8 +248,8 @@ Public Class TaskListItem
         Set(ByVal sValue As String)
             If sValue <> String.Empty Then
                 Try
-                    If CDate(sValue) >= m_Created Then
-                        m_Started = DateValue(sValue)
+                    If StringToDate(sValue) >= m_Created Then
+                        m_Started = StringToDate(sValue)
                     End If
                 Catch ex As Exception
                 End Try
@@ -282,8 +282,8 @@ Public Class TaskListItem
         Set(ByVal sValue As String)
             If sValue <> String.Empty Then
                 Try
-                    If CDate(sValue) >= m_Created Then
-                        m_Completed = DateValue(sValue)
+                    If StringToDate(sValue) >= m_Created Then
+                        m_Completed = StringToDate(sValue)
                     End If
                 Catch ex As Exception
                 End Try
@@ -316,8 +316,8 @@ Public Class TaskListItem
         Set(ByVal sValue As String)
             If sValue <> String.Empty Then
                 Try
-                    If CDate(sValue) >= m_Created Then
-                        m_Reported = DateValue(sValue)
+                    If StringToDate(sValue) >= m_Created Then
+                        m_Reported = StringToDate(sValue)
                     End If
                 Catch ex As Exception
                 End Try
@@ -380,6 +380,13 @@ Public Class TaskListItem
         Else
             Return String.Empty
         End If
+    End Function
+
+    ''' <summary>
+    ''' Reads a date as DateToString writes it, month first whatever the culture.
+    ''' </summary>
+    Private Function StringToDate(ByVal sValue As String) As Date
+        Return Date.Parse(sValue, Globalization.CultureInfo.InvariantCulture).Date
     End Function
 
     Public Function ZeroPad(ByVal Number As String, ByVal Digits As Integer) As String

@@ -45,7 +45,7 @@ Public Class dlgProperties
         m_Task.Description = txtDescription.Text
         ' When a box is unchecked, Started or Due is left as it was; a task already started keeps
         ' its date.
-        If chkStarted.Checked = True AndAlso m_Task.Started = String.Empty Then m_Task.Started = Now
-        If chkDue.Checked = True Then m_Task.Due = dtDue.Value
+        If chkStarted.Checked = True AndAlso m_Task.Started = String.Empty Then m_Task.Started = m_Task.DateToString(Now)
+        If chkDue.Checked = True Then m_Task.Due = m_Task.DateToString(dtDue.Value)
     End Sub
 End Class

@@ -43,11 +43,11 @@ Public Class ucTaskDetails
         ' badge redrawn from the re-read status.
         Select Case m_Task.CurrentStatus
             Case TaskListItem.enumStatus.Started, TaskListItem.enumStatus.PastDue
-                m_Task.Completed = Now()
+                m_Task.Completed = m_Task.DateToString(Now())
             Case TaskListItem.enumStatus.Completed
                 m_Task.Completed = Nothing
             Case TaskListItem.enumStatus.Created
-                m_Task.Started = Now()
+                m_Task.Started = m_Task.DateToString(Now())
         End Select
         UpdateList()
     End Sub

@@ -23,12 +23,13 @@ Public Class ucTaskSettings
 
             Me.rtbNotes.DataBindings.Add("Text", Me.m_Task, "Notes")
             Me.cboCategory.DataBindings.Add("Text", Me.m_Task, "Category")
-            ' An empty date leaves the picker unchanged, since DateValue cannot parse it.
+            ' An empty date leaves the picker unchanged, since as a date it is Nothing, below the
+            ' picker's range.
             If Me.m_Task.Due <> String.Empty Then
-                Me.dtStatus.Value = DateValue(Me.m_Task.Due)
+                Me.dtStatus.Value = Me.m_Task.DueAsDate
             End If
             If Me.m_Task.Created <> String.Empty Then
-                Me.dtCreated.Value = DateValue(Me.m_Task.Created)
+                Me.dtCreated.Value = Me.m_Task.CreatedAsDate
             End If
 
             ' Raises Invalidated, whose handler reads m_Task through DataSource, so m_Task must be
@@ -39,6 +40,8 @@ Public Class ucTaskSettings
     End Sub
 
     Private Sub ucTaskSettings_Invalidated(ByVal sender As Object, ByVal e As System.Windows.Forms.InvalidateEventArgs) Handles Me.Invalidated
+        ' The control can be invalidated before any task is loaded.
+        If DataSource Is Nothing Then Exit Sub
         If Not cboCategory.Items.IndexOf(DataSource.Category) < 0 Then
             cboCategory.SelectedIndex = cboCategory.Items.IndexOf(DataSource.Category)
         Else
@@ -47,7 +50,7 @@ Public Class ucTaskSettings
             cboCategory.SelectedIndex = cboCategory.Items.Add(DataSource.Category)
         End If
 
-        dtCreated.Value = DateValue(DataSource.Created)
+        If DataSource.Created <> String.Empty Then dtCreated.Value = DataSource.CreatedAsDate
         If DataSource.Created IsNot String.Empty Then
             cboStatus.SelectedIndex = 0
         End If

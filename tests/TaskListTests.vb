@@ -147,18 +147,27 @@ Public Class TaskListTests
 
     <Fact>
     Public Sub Closing_SavesEveryFieldAndKeepsThePreviousFileAsBackup()
-        WriteTasks(TaskXml(1, "Work", "Write report", started:="12/02/2026", due:="12/30/2099"), TaskXml(2, "Home", "Fix fence", completed:="12/03/2026"))
-        Dim before = File.ReadAllText(DataFile)
-        Using frm = OpenMain()
-            frm.Close()
-        End Using
-        Assert.Equal(before, File.ReadAllText(DataFile & ".backup"))
-        Assert.Equal(18, Fields(DataFile).Length)
-        Assert.Equal(Fields(DataFile & ".backup"), Fields(DataFile))
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            ' The file's dates are month first, and a day-first culture keeps them so.
+            For Each name In {culture.Name, "en-GB"}
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+                WriteTasks(TaskXml(1, "Work", "Write report", started:="12/02/2026", due:="12/30/2099"), TaskXml(2, "Home", "Fix fence", completed:="12/03/2026"))
+                Dim before = File.ReadAllText(DataFile)
+                Using frm = OpenMain()
+                    frm.Close()
+                End Using
+                Assert.Equal(before, File.ReadAllText(DataFile & ".backup"))
+                Assert.Equal(18, Fields(DataFile).Length)
+                Assert.Equal(Fields(DataFile & ".backup"), Fields(DataFile))
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
-    Public Sub UnreadableFile_IsReplacedByItsBackupWithAMessage()
+    Public Sub UnreadableFile_IsReplacedByItsBackupWithAMessage_AndAnUnreadableTaskStopsSaving()
         WriteTasks(TaskXml(1, "Work", "Write report"))
         File.Move(DataFile, DataFile & ".backup")
         File.WriteAllText(DataFile, "<tasklist><task><id>1</id")
