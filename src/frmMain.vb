@@ -136,6 +136,8 @@ Public Class frmMain
             ' This relies on the designer order: node 0 is "All" (the categories) and node 1 is
             ' "Status". Only when both are fully checked is there nothing to filter.
             If tvCategories.Nodes(0).Checked And tvCategories.Nodes(1).Checked Then
+                ' The category filter goes too, so a refresh or sort does not bring it back.
+                m_Filter.Clear()
                 ClearFilter()
             Else
                 'Clear Checked Categories
@@ -268,7 +270,7 @@ Public Class frmMain
 
                                 ' A missing column or a value that cannot convert throws here. The
                                 ' inner Catch then stops reading, and the tasks already added are
-                                ' kept.
+                                ' shown but never saved over the file.
                                 item.ID = dR.Item("id")
                                 item.Title = dR.Item("title")
                                 item.Category = dR.Item("category")
@@ -297,15 +299,25 @@ Public Class frmMain
                     m_data.Dispose()
 
                 Catch ex As Exception
+                    ' A file with no tasks holds no table, so CreateDataReader throws for it.
+                    If m_data.Tables.Count > 0 Then
+                        m_ReadFailed = True
+                        MsgBox("There was an error reading your dataset.  Only the tasks read before the error are shown, and changes will not be saved.", MsgBoxStyle.Critical, "Read Error")
+                    End If
                 End Try
 
                 'Apply a blank filter
+                m_Filter.Clear()
                 ApplyFilter(New ArrayList())
 
                 'Expand treeview and check "All" node
                 tvCategories.BeginUpdate()
                 tvCategories.ExpandAll()
                 tvCategories.Nodes(0).Checked = True
+                ' Its categories too, as the blank filter shows them all.
+                For Each categoryNode As TreeNode In tvCategories.Nodes(0).Nodes
+                    categoryNode.Checked = True
+                Next
                 tvCategories.EndUpdate()
 
             End If
@@ -371,6 +383,7 @@ Public Class frmMain
             ' The data is saved whichever way the dialog closes.
             SaveDataset(m_XMLFilename)
             ucTaskDetails.UpdateList()
+            frmProperties.Dispose()
         End If
     End Sub
 

@@ -22,6 +22,11 @@ Public Class TaskListTests
             Assert.Empty(Titles(frm))
             ClickCheck(frm, categories("Work"))
             Assert.Equal({"Write report", "Book travel"}, Titles(frm))
+            ' With Status checked, checking All shows every task again, and a refresh keeps them.
+            ClickCheck(frm, frm.tvCategories.Nodes(1))
+            ClickCheck(frm, frm.tvCategories.Nodes(0))
+            frm.tsbRefresh.PerformClick()
+            Assert.Equal({"Write report", "Fix fence", "Book travel"}, Titles(frm))
         End Using
     End Sub
 
@@ -183,6 +188,20 @@ Public Class TaskListTests
         Using frm = OpenMain()
             Assert.Equal({"Write report"}, Titles(frm))
         End Using
+
+        ' A task with a field missing stops the reading: the tasks before it show, the file stays.
+        WriteTasks(TaskXml(1, "Work", "Write report"), TaskXml(2, "Home", "Fix fence").Replace("<notes />", ""), TaskXml(3, "Work", "Book travel"))
+        Dim before = File.ReadAllText(DataFile)
+        message = Nothing
+        WhenShown(Of Form)(Sub(box)
+                               message = box.Text
+                               box.Close()
+                           End Sub)
+        Using frm = OpenMain()
+            Assert.Equal({"Read Error", "Write report"}, {message, Titles(frm).Single()})
+            frm.Close()
+        End Using
+        Assert.Equal(before, File.ReadAllText(DataFile))
     End Sub
 
     <Fact>
