@@ -66,9 +66,8 @@ Public Class frmMain
     ''' When the form is closing, save settings and data
     ''' </summary>
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The data file is written before the window settings, using the same fixed path as the
-        ' load.
-        SaveDataset(Application.StartupPath & "\tasklistdata.xml")
+        ' The data file is written before the window settings.
+        SaveDataset(m_XMLFilename)
 
         'Save Task Reporter window settings
         My.MySettings.Default.Size = Me.Size
@@ -110,7 +109,7 @@ Public Class frmMain
     ''' Handle any functionality after a node is check state is changed
     ''' </summary>
     Private Sub tvCategories_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvCategories.AfterCheck
-        Dim nodeEnumerator As TreeNode
+        Dim changedNode As TreeNode
         Dim childNode As TreeNode
 
         ' Only user clicks and keys are handled. Setting Checked in code raises AfterCheck with an
@@ -120,18 +119,18 @@ Public Class frmMain
             tvCategories.BeginUpdate()
 
             'Update the values in the child nodes
-            nodeEnumerator = e.Node
-            For Each childNode In nodeEnumerator.Nodes
-                childNode.Checked = nodeEnumerator.Checked
+            changedNode = e.Node
+            For Each childNode In changedNode.Nodes
+                childNode.Checked = changedNode.Checked
             Next
             'Uncheck the parent node as well
-            If Not nodeEnumerator.Checked AndAlso nodeEnumerator.Parent IsNot Nothing Then
+            If Not changedNode.Checked AndAlso changedNode.Parent IsNot Nothing Then
                 ' Unchecking any child also unchecks its parent. "All" or "Status" therefore stays
                 ' checked only while every child under it is checked.
-                nodeEnumerator.Parent.Checked = False
+                changedNode.Parent.Checked = False
             End If
             'Clear the node
-            nodeEnumerator = Nothing
+            changedNode = Nothing
 
             ' This relies on the designer order: node 0 is "All" (the categories) and node 1 is
             ' "Status". Only when both are fully checked is there nothing to filter.
@@ -174,11 +173,11 @@ Public Class frmMain
                 ' Each unchecked status node adds its bit to the mask. With the designer defaults,
                 ' Completed and Reported are unchecked, so the mask is 8 + 16 = 24.
                 Select Case statusNode.Name
-                    Case "nodeCreated" : StatusFilter += 1
-                    Case "nodeInProgress" : StatusFilter += 2
-                    Case "nodePastDue" : StatusFilter += 4
-                    Case "nodeCompleted" : StatusFilter += 8
-                    Case "nodeReported" : StatusFilter += 16
+                    Case "nodeCreated" : StatusFilter += TaskListItem.enumStatus.Created
+                    Case "nodeInProgress" : StatusFilter += TaskListItem.enumStatus.Started
+                    Case "nodePastDue" : StatusFilter += TaskListItem.enumStatus.PastDue
+                    Case "nodeCompleted" : StatusFilter += TaskListItem.enumStatus.Completed
+                    Case "nodeReported" : StatusFilter += TaskListItem.enumStatus.Reported
                 End Select
             End If
         Next
@@ -252,8 +251,8 @@ Public Class frmMain
             ' m_Tasks.
             m_Tasks = New ArrayList
 
-            If File.Exists(Application.StartupPath() & "\tasklistdata.xml") Then
-                m_data.ReadXml(Application.StartupPath() & "\tasklistdata.xml")
+            If File.Exists(XMLFilename) Then
+                m_data.ReadXml(XMLFilename)
 
                 'Populate Gui
                 Try
@@ -323,8 +322,8 @@ Public Class frmMain
             End If
         Catch ex As Exception
             'Restore the last backup dataset
-            If File.Exists(Application.StartupPath() & "\tasklistdata.xml.backup") Then
-                File.Copy(Application.StartupPath() & "\tasklistdata.xml.backup", Application.StartupPath() & "\tasklistdata.xml", True)
+            If File.Exists(XMLFilename & ".backup") Then
+                File.Copy(XMLFilename & ".backup", XMLFilename, True)
                 m_ReadFailed = True
                 MsgBox("There was an error reading your dataset.  Restart the application to read from the last backup dataset.", MsgBoxStyle.Critical, "Read Error")
             End If
