@@ -166,14 +166,14 @@ Partial Public Class MultiLineListBox
     ' Items are read from DataSource, not Items, so DataSource must be set and must hold
     ' TaskListItem objects.
     If e.Index > -1 And e.Index < Me.DataSource.Count Then
-      Dim m As TaskListItem = Me.DataSource.Item(e.Index)
-      Dim sizef As SizeF = e.Graphics.MeasureString(m.Description, Me.Font, Me.Width - 24)
-      Dim sizef2 As SizeF = e.Graphics.MeasureString("M", Me.titleFont)
+      Dim Task As TaskListItem = Me.DataSource.Item(e.Index)
+      Dim descSize As SizeF = e.Graphics.MeasureString(Task.Description, Me.Font, Me.Width - 24)
+      Dim titleSize As SizeF = e.Graphics.MeasureString("M", Me.titleFont)
 
       ' The height is the wrapped description plus one title line plus padding. Example:
       ' description 30 px, title 15 px, 6 px above and below, and 8 px under the title gives 30 +
       ' 15 + 12 + 8 = 65.
-      e.ItemHeight = Int(sizef.Height + sizef2.Height + PaddingY * 2 + PaddingTitle)
+      e.ItemHeight = Int(descSize.Height + titleSize.Height + PaddingY * 2 + PaddingTitle)
       ' Mono pages even this list (scroll bar, keys, wheel) by ItemHeight, so it takes the tallest
       ' task's and a selected task stays in view; Windows only stores it here.
       ItemHeight = Math.Min(Math.Max(ItemHeight, e.ItemHeight), 255)
@@ -282,7 +282,7 @@ Partial Public Class MultiLineListBox
 #Region "Mouse"
   Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
     Dim Item As Integer = Me.IndexFromPoint(e.X, e.Y)
-    If Not Item = -1 And Not Item = 65535 Then
+    If Not Item = NoMatches And Not Item = 65535 Then
       If e.Button = Windows.Forms.MouseButtons.Right Then
       End If
     End If
