@@ -53,7 +53,7 @@ Public Class AutoUpdate
         Const updateKey As String = "UPDATE_KEY_PLACEHOLDER"
 
         Dim projName As String = Assembly.GetEntryAssembly().GetName().Name
-        Dim ReplyLine As String = "update.php?key=" & updateKey & "&vb=" & projName
+        Dim RequestLine As String = "update.php?key=" & updateKey & "&vb=" & projName
         Dim UrlPathFiles As String = RemotePath & projName & "/"
 
         'remove updateKey from CommandLine
@@ -73,10 +73,10 @@ Public Class AutoUpdate
         End If
 
         'check for update
-        Dim b As Boolean = False
+        Dim updateStarted As Boolean = False
         Try
             Dim req As HttpWebRequest = _
-            CType(System.Net.WebRequest.Create(RemotePath & ReplyLine), HttpWebRequest)
+            CType(System.Net.WebRequest.Create(RemotePath & RequestLine), HttpWebRequest)
             Dim res As HttpWebResponse = CType(req.GetResponse(), HttpWebResponse)
             Dim resStream As Stream = res.GetResponseStream()
             Dim sr As StreamReader = New StreamReader(resStream, System.Text.Encoding.GetEncoding("utf-8"))
@@ -96,15 +96,15 @@ Public Class AutoUpdate
                     Dim webClient As New WebClient
                     webClient.DownloadFile(RemotePath & "autoupdate.exe", Application.StartupPath & "\autoupdate.exe")
                     System.Diagnostics.Process.Start(Application.StartupPath & "\autoupdate.exe", autoupdateCommand)
-                    b = True
+                    updateStarted = True
                 End If
             End If
 
         Catch ex As Exception
-            b = False
+            updateStarted = False
         End Try
 
-        Return b
+        Return updateStarted
 
     End Function
 
@@ -116,7 +116,7 @@ Public Class TaskListItem
     Private m_Category As String
     Private m_Description As String
     Private m_Notes As String
-    Private m_Created As Date = DateValue(Now.ToString)
+    Private m_Created As Date = Today
     Private m_Due As Date
     Private m_Started As Date
     Private m_Completed As Date
@@ -215,7 +215,7 @@ Public Class TaskListItem
                     ' If added the DateCreated check to ensure that the Due Date is on or after the Created Date
                     If StringToDate(sValue) >= m_Created Then
                         ' if all the checks have passed, then set the Due Date
-                        m_Due = (StringToDate(sValue))
+                        m_Due = StringToDate(sValue)
                     End If
                 Catch ex As Exception
                 End Try
@@ -396,8 +396,7 @@ Public Class TaskListItem
             sBuilder.Append("0"c, toPadTo)
         End If
         sBuilder.Append(Number)
-        Dim FullString = sBuilder.ToString
-        Return FullString
+        Return sBuilder.ToString
     End Function
 
 End Class
