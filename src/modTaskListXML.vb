@@ -23,7 +23,7 @@ Module modTaskListXML
       With xmlOut
         .Formatting = Formatting.Indented
         .Indentation = 1
-        .IndentChar = Chr(9) ' tab character
+        .IndentChar = ControlChars.Tab
         .WriteStartDocument() ' first call 
         .WriteStartElement("tasklist")
 
