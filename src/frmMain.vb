@@ -132,16 +132,15 @@ Public Class frmMain
             'Clear the node
             changedNode = Nothing
 
+            ' Clear Checked Categories, also when nothing is filtered, so a refresh or sort does
+            ' not bring them back.
+            m_Filter.Clear()
+
             ' This relies on the designer order: node 0 is "All" (the categories) and node 1 is
             ' "Status". Only when both are fully checked is there nothing to filter.
             If tvCategories.Nodes(0).Checked And tvCategories.Nodes(1).Checked Then
-                ' The category filter goes too, so a refresh or sort does not bring it back.
-                m_Filter.Clear()
                 ClearFilter()
             Else
-                'Clear Checked Categories
-                m_Filter.Clear()
-
                 'Add categories to filter
                 For Each childNode In tvCategories.Nodes(0).Nodes
                     If Not childNode.Checked Then
